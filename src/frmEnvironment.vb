@@ -22,6 +22,14 @@ Public Class frmEnvironment
 
     End Sub
 
+    Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+
+        If (e.Button And MouseButtons.Left) = MouseButtons.Left Then
+            '押下位置を記憶する
+            mousePoint = New System.Drawing.Point(e.X, e.Y)
+        End If
+    End Sub
+
     Private Sub Form1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove, pbx1.MouseMove
 
         If (e.Button And MouseButtons.Left) = MouseButtons.Left Then

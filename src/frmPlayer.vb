@@ -174,6 +174,21 @@ Friend Class frmPlayer
 
     End Sub
 
+    Private Sub Form1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        ' =================================================
+        ' FUNCTION: Form1_MouseDown
+        ' 機能: マウスボタン押下時の処理
+        ' -------------------------------------------------
+        ' 戻り値: Void
+        ' =================================================
+
+        If (e.Button And MouseButtons.Left) = MouseButtons.Left Then
+            '押下位置を記憶する
+            mousePoint = New Point(e.X, e.Y)
+        End If
+
+    End Sub
+
     Private Sub Form1_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove, MS1.MouseMove
 
         ' The form takes focus once, on the first mouse move.
