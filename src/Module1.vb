@@ -96,11 +96,10 @@ Module Module1
         Call objKey.SetValue("intBalance3", 0)
         Call objKey.SetValue("intBalance5", 0)
         Call objKey.SetValue("strPlayFile1", "")
-        Call objKey.SetValue("strPalyFile2", "")
+        Call objKey.SetValue("strPlayFile2", "")
         Call objKey.SetValue("strPlayFile3", "")
         Call objKey.SetValue("strRecordFile", "")
-        ' intDispList is saved under the name blnDispList, so reading code must use that name.
-        Call objKey.SetValue("blnDispList", 0)
+        Call objKey.SetValue("intDispList", 0)
 
     End Sub
 

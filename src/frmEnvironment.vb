@@ -209,7 +209,7 @@ Public Class frmEnvironment
             ' The file paths and the list flag are not edited here. They are rewritten from their
             ' current in-memory values on every save.
             regkey.SetValue("strPlayFile1", strPLayFile1)
-            regkey.SetValue("strPalyFile2", strPLayFile2)
+            regkey.SetValue("strPlayFile2", strPLayFile2)
             regkey.SetValue("strPlayFile3", strPLayFile3)
             regkey.SetValue("strRecordFile", strRecordFile)
             regkey.SetValue("intDispList", intDispList)

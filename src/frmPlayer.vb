@@ -464,8 +464,9 @@ Friend Class frmPlayer
     End Sub
 
     ''' <summary>
-    ''' Every state other than 1 (playing back the recording) takes the recording path. This handler
-    ''' is also called from WMP1's auto-stop and the stop menu item.
+    ''' States 1 and 3 (playing back the recording, or paused) take the playback path; every other
+    ''' state takes the recording path. This handler is also called from WMP1's auto-stop and the
+    ''' stop menu item.
     ''' </summary>
     Public Sub btnStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles btnStop.Click
@@ -481,7 +482,7 @@ Friend Class frmPlayer
         ' 状態により分岐
         Select Case intWMPStatus
 
-            Case 1
+            Case 1, 3
 
                 WMP4.Ctlcontrols.stop()
 
