@@ -94,7 +94,7 @@ Namespace [LIB]
             Private dataSize As Integer
 
             Public Sub New(ByVal path As String, ByVal wfx As MMSYSTEM.WAVEFORMATEX)
-                writer = New BinaryWriter(New FileStream(path, FileMode.Create, FileAccess.Write))
+                writer = New BinaryWriter(New FileStream(path, FileMode.Create, FileAccess.Write, FileShare.Read))
                 writer.Write(Text.Encoding.ASCII.GetBytes("RIFF"))
                 writer.Write(0)
                 writer.Write(Text.Encoding.ASCII.GetBytes("WAVEfmt "))

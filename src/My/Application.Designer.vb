@@ -11,7 +11,9 @@ Namespace My
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Public Sub New()
             MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
-            Me.IsSingleInstance = False
+            ' A second copy hands over to the first and ends. (Under Mono the process-name check in
+            ' Form1_Load cannot see other copies: Mono names them after its runtime.)
+            Me.IsSingleInstance = True
             Me.EnableVisualStyles = True
             Me.SaveMySettingsOnExit = True
             Me.ShutDownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
