@@ -28,7 +28,7 @@ Friend Module UI
         t.IsBackground = True
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
-        made.WaitOne()
+        If Not made.WaitOne(60000) Then Throw New TimeoutException("The UI thread did not start.")
         Return c
     End Function
 
