@@ -40,6 +40,7 @@ Partial Class frmPlayList
         'LBX
         '
         Me.LBX.BackColor = System.Drawing.Color.LemonChiffon
+        Me.LBX.ForeColor = System.Drawing.Color.Black
         Me.LBX.ItemHeight = 12
         Me.LBX.Location = New System.Drawing.Point(8, 276)
         Me.LBX.Name = "LBX"
