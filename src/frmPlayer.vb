@@ -44,6 +44,7 @@ Friend Class frmPlayer
         btnStart.Enabled = False
         btnPlay.Enabled = False
         btnStop.Enabled = True
+        btnSave.Enabled = False
         btnRecording.Visible = True
         btnStart.Visible = False
 
@@ -74,6 +75,8 @@ Friend Class frmPlayer
         btnSave.Enabled = True
         btnRecording.Visible = False
         btnStart.Visible = True
+        btnTmpStop.Visible = True
+        RTStop.Text = "一時停止(&T)"
 
         btnEnd.Enabled = True
         ToolStripMenuItem1.Enabled = True
@@ -322,7 +325,7 @@ Friend Class frmPlayer
 
 
         ' MP3をWav出力に変換
-        strSavePath = Replace(txtSave.Text, ".mp3", ".wav")
+        strSavePath = System.IO.Path.ChangeExtension(txtSave.Text, ".wav")
 
 
         samplingRate = 44100
@@ -562,9 +565,9 @@ Friend Class frmPlayer
                     ' カレントフォルダの変更
                     ChDir(Application.StartupPath)
 
-                    ' Paths are quoted so names with spaces survive. The call waits at most 10000
-                    ' ms, and after that execution continues whether or not lame has finished.
-                    Shell("lame.exe -h " & """" & strWavFile & """ """ & strMp3File & """", AppWinStyle.MinimizedNoFocus, True, 10000)
+                    ' Paths are quoted so names with spaces survive. The call waits until lame has
+                    ' finished.
+                    Shell("lame.exe -h " & """" & strWavFile & """ """ & strMp3File & """", AppWinStyle.MinimizedNoFocus, True, -1)
 
                     btnMessage.Visible = False
 
@@ -721,7 +724,7 @@ NEXTSTEP:
             System.Diagnostics.Process.GetCurrentProcess().ProcessName).Length > 1 Then
 
             MsgBox("多重起動はできません。", MsgBoxStyle.Exclamation, strMsgTitle)
-            Application.Exit()
+            End
 
         End If
 
@@ -954,7 +957,7 @@ NEXTSTEP:
             End If
 
             ' MP3をWav出力に変換
-            strSavePath = Replace(txtSave.Text, ".mp3", ".wav")
+            strSavePath = System.IO.Path.ChangeExtension(txtSave.Text, ".wav")
 
         End If
 

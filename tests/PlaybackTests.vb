@@ -91,6 +91,7 @@ Public Class PlaybackTests
                 Assert.Equal(0, intWMPStatus)
                 Assert.Equal(1, p.WMP4.playState)
                 Assert.False(p.btnStop.Enabled)
+                Assert.True(Ctl(Of Button)(p, "btnTmpStop").Visible)
             End Sub)
     End Sub
 

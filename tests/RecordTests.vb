@@ -35,6 +35,7 @@ Public Class RecordTests
                 Assert.False(IO.File.Exists(take))
                 Assert.Equal(2, intWMPStatus)
                 Assert.True(Ctl(Of Button)(p, "btnRecording").Visible)
+                Assert.False(Ctl(Of Button)(p, "btnSave").Enabled)
                 Assert.Equal(3, p.WMP2.playState)
 
                 Wait(600)
@@ -65,6 +66,12 @@ Public Class RecordTests
                 Assert.Equal(0, intWMPStatus)
                 Assert.False(IO.File.Exists(Temp("rec2.wav")))
                 Assert.InRange(Duration(take), 1200, 2200)
+
+                Ctl(Of TextBox)(p, "txtSave").Text = Temp("REC6.MP3")
+                Ctl(Of Button)(p, "btnStart").PerformClick()
+                Wait(600)
+                p.RStop.PerformClick()
+                Assert.Equal("録音を完了しました。", Shown.Last())
             End Sub)
     End Sub
 
