@@ -100,6 +100,7 @@ Module Module1
         Call objKey.SetValue("strPlayFile3", "")
         Call objKey.SetValue("strRecordFile", "")
         Call objKey.SetValue("intDispList", 0)
+        objKey.Close()
 
     End Sub
 

@@ -180,6 +180,7 @@ Public Class frmEnvironment
             frmPlayer.WMP3.settings.balance = CType(BUD3.Value, Integer)
 
             intBalance5 = CType(BUD5.Value, Integer)
+            frmPlayList.WMP5.settings.balance = intBalance5
 
             'レジストリに保存
             Dim regkey As RegistryKey
@@ -213,6 +214,7 @@ Public Class frmEnvironment
             regkey.SetValue("strPlayFile3", strPLayFile3)
             regkey.SetValue("strRecordFile", strRecordFile)
             regkey.SetValue("intDispList", intDispList)
+            regkey.Close()
 
             MsgBox("設定を保存しました。", MsgBoxStyle.Information, strMsgTitle)
 
@@ -269,8 +271,10 @@ Public Class frmEnvironment
             regkey = Registry.CurrentUser.CreateSubKey("Software\BelviZo\MSR")
 
             regkey.SetValue("strListFolder", strListFolder)
+            regkey.Close()
 
         End If
+        fl.Dispose()
 
 
     End Sub
