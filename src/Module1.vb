@@ -32,15 +32,15 @@ Module Module1
     Public intPlayAll As Integer
     Public intStopAll As Integer
     Public intAutoStop As Integer
-    Public strPLayFile1 As String
-    Public strPLayFile2 As String
-    Public strPLayFile3 As String
+    Public strPlayFile1 As String
+    Public strPlayFile2 As String
+    Public strPlayFile3 As String
     Public strRecordFile As String
     Public intWavCnt As Integer
     Public blnPreStop As Boolean
     Public intDispList As Integer
     Public strListFolder As String
-    Public blnPLay5 As Boolean
+    Public blnPlay5 As Boolean
     Public intSelIndex As Integer
     Public blnFocus As Boolean
     'レジストリ初期化
@@ -67,9 +67,9 @@ Module Module1
         intBalance2 = 0
         intBalance3 = 0
         intBalance5 = 0
-        strPLayFile1 = ""
-        strPLayFile2 = ""
-        strPLayFile3 = ""
+        strPlayFile1 = ""
+        strPlayFile2 = ""
+        strPlayFile3 = ""
         strRecordFile = ""
         intDispList = 0
 

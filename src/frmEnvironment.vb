@@ -209,9 +209,9 @@ Public Class frmEnvironment
             regkey.SetValue("intBalance5", intBalance5)
             ' The file paths and the list flag are not edited here. They are rewritten from their
             ' current in-memory values on every save.
-            regkey.SetValue("strPlayFile1", strPLayFile1)
-            regkey.SetValue("strPlayFile2", strPLayFile2)
-            regkey.SetValue("strPlayFile3", strPLayFile3)
+            regkey.SetValue("strPlayFile1", strPlayFile1)
+            regkey.SetValue("strPlayFile2", strPlayFile2)
+            regkey.SetValue("strPlayFile3", strPlayFile3)
             regkey.SetValue("strRecordFile", strRecordFile)
             regkey.SetValue("intDispList", intDispList)
             regkey.Close()

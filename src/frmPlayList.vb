@@ -1,6 +1,6 @@
 ''' <summary>
 ''' List window beside the main window. LBX holds items "name;full path", which play one after the
-''' other in WMP5 while blnPLay5 is set.
+''' other in WMP5 while blnPlay5 is set.
 ''' </summary>
 Public Class frmPlayList
 
@@ -54,7 +54,7 @@ Public Class frmPlayList
     Private Sub WMP5_PlayStateChange(ByVal sender As Object, ByVal e As AxWMPLib._WMPOCXEvents_PlayStateChangeEvent) Handles WMP5.PlayStateChange
 
         ' Playstate 8 is "media ended".
-        If e.newState <> 8 Or blnPLay5 = False Then
+        If e.newState <> 8 Or blnPlay5 = False Then
             Exit Sub
         End If
 
@@ -72,7 +72,7 @@ Public Class frmPlayList
         Else
 
             'リスト再生終了
-            blnPLay5 = False
+            blnPlay5 = False
 
             ' As with the main track, the end of the list ends a recording when auto-stop is on.
             If intWMPStatus = 2 And intAutoStop = 1 And blnPreStop = False Then
@@ -86,7 +86,7 @@ Public Class frmPlayList
     Public Sub btnStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStop.Click
 
         'リスト再生を停止
-        blnPLay5 = False
+        blnPlay5 = False
         WMP5.Ctlcontrols.stop()
 
     End Sub

@@ -399,7 +399,7 @@ Friend Class frmPlayer
                     frmPlayList.WMP5.settings.rate = sglSpeed5
                     frmPlayList.WMP5.settings.balance = intBalance5
                     frmPlayList.WMP5.Ctlcontrols.play()
-                    blnPLay5 = True
+                    blnPlay5 = True
 
                 End If
 
@@ -770,48 +770,48 @@ NEXTSTEP:
 
                 'リスト一覧は別途
 
-                strPLayFile1 = regKey.GetValue("strPlayFile1")
+                strPlayFile1 = regKey.GetValue("strPlayFile1")
                 '再生できない時は非表示
-                If strPLayFile1 <> "" AndAlso chkPlayList.Checked = False Then
+                If strPlayFile1 <> "" AndAlso chkPlayList.Checked = False Then
 
-                    txtRef1.Text = strPLayFile1
+                    txtRef1.Text = strPlayFile1
                     WMP1.settings.rate = sglSpeed1
                     WMP1.settings.balance = intBalance1
 
                     WMP1.settings.autoStart = False
                     WMP1.settings.setMode("loop", False)
 
-                    WMP1.URL = strPLayFile1
+                    WMP1.URL = strPlayFile1
 
                 End If
 
-                strPLayFile2 = regKey.GetValue("strPlayFile2")
+                strPlayFile2 = regKey.GetValue("strPlayFile2")
                 '再生できない時は非表示
-                If strPLayFile2 <> "" Then
+                If strPlayFile2 <> "" Then
 
-                    txtRef2.Text = strPLayFile2
+                    txtRef2.Text = strPlayFile2
                     WMP2.settings.rate = sglSpeed2
                     WMP2.settings.balance = intBalance2
 
                     WMP2.settings.autoStart = False
                     WMP2.settings.setMode("loop", False)
 
-                    WMP2.URL = strPLayFile2
+                    WMP2.URL = strPlayFile2
                 End If
 
 
-                strPLayFile3 = regKey.GetValue("strPlayFile3")
+                strPlayFile3 = regKey.GetValue("strPlayFile3")
                 '再生できない時は非表示
-                If strPLayFile3 <> "" Then
+                If strPlayFile3 <> "" Then
 
-                    txtRef3.Text = strPLayFile3
+                    txtRef3.Text = strPlayFile3
                     WMP3.settings.rate = sglSpeed3
                     WMP3.settings.balance = intBalance3
 
                     WMP3.settings.autoStart = False
                     WMP3.settings.setMode("loop", False)
 
-                    WMP3.URL = strPLayFile3
+                    WMP3.URL = strPlayFile3
 
                 End If
 

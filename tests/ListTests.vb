@@ -44,7 +44,7 @@ Public Class ListTests
                 Assert.Equal(2, intWMPStatus)
 
                 Assert.True(WaitFor(Function() intWMPStatus = 0, 8000))
-                Assert.False(blnPLay5)
+                Assert.False(blnPlay5)
                 Assert.Equal({"録音を完了しました。"}, Shown)
             End Sub)
     End Sub
