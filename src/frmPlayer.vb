@@ -434,7 +434,7 @@ Friend Class frmPlayer
     ''' backing tracks. strSavePath must already be set, by btnSave or btnStart.
     ''' </summary>
     Public Sub RecordingStart()
-        ' 録音開始処理（整理１１）
+        ' 録音開始処理
 
         Dim channels As Integer
         Dim samplingRate As Integer
@@ -689,8 +689,6 @@ NEXTSTEP:
             Dim strList As String
             Dim i As Integer
 
-            strList = ""
-
             strList = frmPlayList.LBX.Items(0)
 
             For i = 1 To frmPlayList.LBX.Items.Count - 1
@@ -717,7 +715,6 @@ NEXTSTEP:
         ' =================================================
 
         Dim regKey As Microsoft.Win32.RegistryKey
-        Dim s As String
 
         ' 既に起動していたら終了する
         If System.Diagnostics.Process.GetProcessesByName( _
@@ -737,8 +734,6 @@ NEXTSTEP:
             SetInitialize()
 
         Else
-
-            s = DirectCast(regKey.GetValue("string"), String)
 
             'Iniファイル情報により処理を分岐
             Try
@@ -1019,13 +1014,9 @@ NEXTSTEP:
         ' =================================================
 
 
-        Dim iPlayState As Integer
-
-        iPlayState = WMP1.playState
-
         ' Playstate 1 is "stopped". When the main track stops during recording with auto-stop on,
         ' the recording is ended, unless the stop came from btnStop itself.
-        If iPlayState = 1 Then
+        If WMP1.playState = 1 Then
             ' 停止中の場合
 
             If intWMPStatus = 2 And intAutoStop = 1 And blnPreStop = False Then
