@@ -63,10 +63,10 @@ Public Class frmEnvironment
             If intStopAll = 1 Then chkStopAll.Checked = True
             If intAutoStop = 1 Then chkAutoStop.Checked = True
 
-            BUD1.Value = CType(intBalance1, Decimal)
-            BUD2.Value = CType(intBalance2, Decimal)
-            BUD3.Value = CType(intBalance3, Decimal)
-            BUD5.Value = CType(intBalance5, Decimal)
+            BUD1.Value = intBalance1
+            BUD2.Value = intBalance2
+            BUD3.Value = intBalance3
+            BUD5.Value = intBalance5
 
             txtRef1.Text = strListFolder
 
@@ -116,16 +116,16 @@ Public Class frmEnvironment
             End If
 
             ' Example: 1.5 in the box becomes rate 1.5, i.e. one and a half times normal speed.
-            sglSpeed1 = CType(NUD1.Value, Single)
+            sglSpeed1 = NUD1.Value
             frmPlayer.WMP1.settings.rate = sglSpeed1
 
-            sglSpeed2 = CType(NUD2.Value, Single)
+            sglSpeed2 = NUD2.Value
             frmPlayer.WMP2.settings.rate = sglSpeed2
 
-            sglSpeed3 = CType(NUD3.Value, Single)
+            sglSpeed3 = NUD3.Value
             frmPlayer.WMP3.settings.rate = sglSpeed3
 
-            sglSpeed5 = CType(NUD5.Value, Single)
+            sglSpeed5 = NUD5.Value
             frmPlayList.WMP5.settings.rate = sglSpeed5
 
             If chkRepeat1.Checked = True Then
@@ -171,13 +171,13 @@ Public Class frmEnvironment
             End If
 
             intBalance1 = CType(BUD1.Value, Integer)
-            frmPlayer.WMP1.settings.balance = CType(BUD1.Value, Integer)
+            frmPlayer.WMP1.settings.balance = intBalance1
 
             intBalance2 = CType(BUD2.Value, Integer)
-            frmPlayer.WMP2.settings.balance = CType(BUD2.Value, Integer)
+            frmPlayer.WMP2.settings.balance = intBalance2
 
             intBalance3 = CType(BUD3.Value, Integer)
-            frmPlayer.WMP3.settings.balance = CType(BUD3.Value, Integer)
+            frmPlayer.WMP3.settings.balance = intBalance3
 
             intBalance5 = CType(BUD5.Value, Integer)
             frmPlayList.WMP5.settings.balance = intBalance5
@@ -256,7 +256,7 @@ Public Class frmEnvironment
         '初期表示するルートフォルダを指定
         fl.RootFolder = Environment.SpecialFolder.Desktop
         'デフォルトで「新しいフォルダを作成する」ボタンを表示しない
-        fl.SelectedPath = CStr(13)
+        fl.SelectedPath = CStr(Environment.SpecialFolder.MyMusic)
         fl.ShowNewFolderButton = False
         'ダイアログを表示する
         If fl.ShowDialog(Me) = DialogResult.OK Then
